@@ -46,7 +46,6 @@ Public Class Form1
 
         Dim objXmlTextReader As New Xml.XmlTextReader(_dataPath)
         Dim objXmlValidatingReader As New Xml.XmlValidatingReader(objXmlTextReader)
-        objXmlValidatingReader.XmlResolver = Nothing
 
         ' Reset on each run, because ValidationHandler only appends and errors from the previous
         ' file would carry over.
