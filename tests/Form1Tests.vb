@@ -54,18 +54,12 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub BrowseSchemaPutsTheChosenFileInTheSchemaBox()
-        Dim form = Shown()
-        Choose(form.btnSchemaPath, Schema)
-        Assert.Equal(Schema, form.txtSchemaPath.Text)
-    End Sub
-
-    <Fact>
-    Public Sub BrowseXMLPutsTheChosenFileInTheXMLBox()
+    Public Sub BrowseButtonsPutTheChosenFileInTheirOwnBoxes()
         Dim form = Shown()
         Dim xml = Incident("1", "2")
+        Choose(form.btnSchemaPath, Schema)
         Choose(form.btnXMLFile, xml)
-        Assert.Equal(xml, form.txtXMLPath.Text)
+        Assert.Equal(Schema & "|" & xml, form.txtSchemaPath.Text & "|" & form.txtXMLPath.Text)
     End Sub
 
     <Fact>
