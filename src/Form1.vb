@@ -30,7 +30,13 @@ Public Class Form1
     End Sub
 
     Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
-        Me.ValidateXML(txtSchemaPath.Text, txtXMLPath.Text, txtSchemaNameSpace.Text)
+        Try
+            Me.ValidateXML(txtSchemaPath.Text, txtXMLPath.Text, txtSchemaNameSpace.Text)
+        Catch Ex As Exception
+            ' A path or file that ValidateXML cannot read is shown here, not left to close the program.
+            txtValidationResult.Text = Ex.Message
+            Return
+        End Try
 
         ' An empty message means ValidationHandler never ran, since every entry it adds is
         ' prefixed with its number.

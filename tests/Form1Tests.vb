@@ -63,7 +63,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub ValidateNumbersEachRunsOwnErrorsOrReportsAPass()
+    Public Sub ValidateNumbersEachRunsOwnErrorsOrReportsAPassOrShowsWhatFailed()
         Dim form = Shown()
         form.txtSchemaPath.Text = Schema
         form.txtXMLPath.Text = Incident("x", "y")
@@ -73,6 +73,9 @@ Public Class Form1Tests
         form.txtXMLPath.Text = Incident("7", "2.5")
         form.btnValidate.PerformClick()
         Assert.Equal("XML passed the schema validation.", form.txtValidationResult.Text)
+        form.txtXMLPath.Text = Schema & ".missing"
+        form.btnValidate.PerformClick()
+        Assert.Contains(Schema & ".missing", form.txtValidationResult.Text)
     End Sub
 
     <Fact>
