@@ -14,13 +14,15 @@ Public Class Form1
     Private _errorNumber As Integer = 0
 
     Private Sub btnSchemaPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSchemaPath.Click
-        BrowseSchema.ShowDialog()
-        txtSchemaPath.Text = BrowseSchema.FileName
+        If BrowseSchema.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            txtSchemaPath.Text = BrowseSchema.FileName
+        End If
     End Sub
 
     Private Sub btnXMLFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnXMLFile.Click
-        BrowseXML.ShowDialog()
-        txtXMLPath.Text = BrowseXML.FileName
+        If BrowseXML.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            txtXMLPath.Text = BrowseXML.FileName
+        End If
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
