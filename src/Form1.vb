@@ -49,10 +49,10 @@ Public Class Form1
         End If
     End Sub
 
-    Public Sub ValidateXML(ByVal _schemaPath As String, _
-        ByVal _dataPath As String, ByVal _schemaNameSpace As String)
+    Public Sub ValidateXML(ByVal schemaPath As String, _
+        ByVal dataPath As String, ByVal schemaNameSpace As String)
 
-        Dim objXmlTextReader As New Xml.XmlTextReader(_dataPath)
+        Dim objXmlTextReader As New Xml.XmlTextReader(dataPath)
         Dim objXmlValidatingReader As New Xml.XmlValidatingReader(objXmlTextReader)
 
         ' Reset on each run, because ValidationHandler only appends and errors from the previous
@@ -60,7 +60,7 @@ Public Class Form1
         _errorMessage = ""
         _errorNumber = 0
         Try
-            objXmlValidatingReader.Schemas.Add(_schemaNameSpace, _schemaPath)
+            objXmlValidatingReader.Schemas.Add(schemaNameSpace, schemaPath)
             objXmlValidatingReader.ValidationType = Xml.ValidationType.Schema
             ' Attach the handler before reading, because without one the reader throws on the
             ' first validation error instead of collecting every error.
