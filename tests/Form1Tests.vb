@@ -37,7 +37,7 @@ Public Class Form1Tests
     Private Shared Sub Choose(button As Button, path As String)
         Answer(Sub(dialog)
                    dialog.ActiveControl.Text = path
-                   CType(dialog.AcceptButton, Button).PerformClick()
+                   dialog.AcceptButton.PerformClick()
                End Sub)
         button.PerformClick()
     End Sub
